@@ -78,6 +78,19 @@
                     <div id="DivRepeater" runat="server" style="width: 100%; padding-top: 1px;">
                         <asp:Repeater ID="rptBookingList" runat="server">
                             <HeaderTemplate>
+                                <table>
+                                    <tr>
+                                        <th>#</th>
+                                        <th>Type</th>
+                                        <th>Patient ID</th>
+                                        <th>Name</th>
+                                        <th>Doctor</th>
+                                        <th>Theatre</th>
+                                        <th></th>
+                                        <th>Status</th>
+                                        <th></th>
+                                        <th></th>
+                                    </tr>
                             </HeaderTemplate>
                             <ItemTemplate>
                                 <tr>
@@ -173,4 +186,5 @@
             <input type="button" id="btnRefreshs" runat="server" style="display: none;" value="Refresh" ClientIDMode="Static" />
         </ContentTemplate>
     </asp:UpdatePanel>
+    <script type="text/javascript" src="TheaterReception.js"></script>
 </asp:Content>

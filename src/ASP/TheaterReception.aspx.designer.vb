@@ -8,6 +8,7 @@ Namespace ASP
     <System.Runtime.CompilerServices.CompilerGlobalScope()>
     Public Class theatre_theaterreception_aspx
         Inherits Global.Theatre_TheaterReception
+        Implements System.Web.SessionState.IRequiresSessionState
 
         Private Shared __initialized As Boolean
 
@@ -20,7 +21,6 @@ Namespace ASP
             MyBase.New()
             Me.AppRelativeVirtualPath = "~/Theatre/TheaterReception.aspx"
             If Not __initialized Then
-                __stringResource = Me.ReadStringResource()
                 Dim dependencies(7) As String
                 dependencies(0) = "~/Theatre/TheaterReception.aspx"
                 dependencies(1) = "~/Theatre/TheatreMaster.master"
@@ -45,7 +45,7 @@ Namespace ASP
         <System.Diagnostics.DebuggerNonUserCode()>
         Private Sub __BuildControlContent1(ByVal __ctrl As Control)
             Dim parser As IParserAccessor = __ctrl
-            parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(0, 9742, True))
+            parser.AddParsedSubObject(New LiteralControl(vbCrLf & "    " & vbCrLf & "    <style type=""text/css"">" & vbCrLf & " " & vbCrLf & "        .Datacount" & vbCrLf & "        {" & vbCrLf & "            position: absolute;" & vbCrLf & "            width:17px;" & vbCrLf & "            height:16px;" & vbCrLf & "          color: LightYellow;" & vbCrLf & vbCrLf & "            text-align: center;" & vbCrLf & "                vertical-align: baseline;" & vbCrLf & "             display:none;" & vbCrLf & "            font-size: 10px;" & vbCrLf & "            padding-top: 1px;" & vbCrLf & "            margin-left: -17px;" & vbCrLf & "            margin-top: -11px;" & vbCrLf & "            background-color: Red;" & vbCrLf & "            -webkit-border-radius: 11px;" & vbCrLf & "            -moz-border-radius: 11px;" & vbCrLf & "            border-radius: 11px;" & vbCrLf & "        }" & vbCrLf & "        .NewButton" & vbCrLf & "        {" & vbCrLf & "            font-size: 11px;" & vbCrLf & "            " & vbCrLf & "        }" & vbCrLf & "        .divLoadStatus" & vbCrLf & "        {" & vbCrLf & "              width:61%; margin-top:-3%;" & vbCrLf & "        }" & vbCrLf & "        " & vbCrLf & "    </style>" & vbCrLf))
         End Sub
 
         <System.Diagnostics.DebuggerNonUserCode()>
@@ -232,7 +232,7 @@ Namespace ASP
         <System.Diagnostics.DebuggerNonUserCode()>
         Private Sub __BuildControl__control6(ByVal __ctrl As Control)
             Dim parser As IParserAccessor = __ctrl
-            parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(9742, 2084, True))
+            parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                                <table>" & vbCrLf & "                                    <tr>" & vbCrLf & "                                        <th>#</th>" & vbCrLf & "                                        <th>Type</th>" & vbCrLf & "                                        <th>Patient ID</th>" & vbCrLf & "                                        <th>Name</th>" & vbCrLf & "                                        <th>Doctor</th>" & vbCrLf & "                                        <th>Theatre</th>" & vbCrLf & "                                        <th></th>" & vbCrLf & "                                        <th>Status</th>" & vbCrLf & "                                        <th></th>" & vbCrLf & "                                        <th></th>" & vbCrLf & "                                    </tr>" & vbCrLf & "                            "))
         End Sub
 
         <System.Diagnostics.DebuggerNonUserCode()>
@@ -768,7 +768,7 @@ Namespace ASP
             parser.AddParsedSubObject(New LiteralControl(vbCrLf & "            "))
             showButton = Me.__BuildControlbtnshow()
             parser.AddParsedSubObject(showButton)
-            parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(11826, 378, True))
+            parser.AddParsedSubObject(New LiteralControl(vbCrLf & "            <div class=""groupbox topFix"">" & vbCrLf & "                <fieldset style=""margin-top: -13px; background: #000"">" & vbCrLf & "                    <legend style=""background-color: #6dd8ea; border-radius: 0px; box-shadow: 0px 0px 3px #6dd8ea;" & vbCrLf & "                        font-size: inherit; font-weight: bold; width: unset"">Search </legend>" & vbCrLf & "                </fieldset>" & vbCrLf & "                <div class=""Row"" style=""padding-top: 2%; cursor: default; margin-bottom: 7px"">" & vbCrLf & "                        "))
             wiseSelection = Me.__BuildControlcmbWiseSelection()
             parser.AddParsedSubObject(wiseSelection)
             parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                        "))
@@ -798,7 +798,7 @@ Namespace ASP
             parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                    </div>" & vbCrLf & "                </div>" & vbCrLf & "                <div id=""DivContent"" style=""position: relative; float: left; width: 100%;"">" & vbCrLf & "                    "))
             repeaterDiv = Me.__BuildControlDivRepeater()
             parser.AddParsedSubObject(repeaterDiv)
-            parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(12204, 794, True))
+            parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                    "))
             vipSpan = Me.__BuildControlSpnVip()
             parser.AddParsedSubObject(vipSpan)
             parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                </div>" & vbCrLf & "                <div style=""cursor: default;"" id=""DivVvip"" class=""vvipStyle Legend LGShadow"">" & vbCrLf & "                    VVIP"))
@@ -816,7 +816,7 @@ Namespace ASP
             parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                    "))
             emergencySpan = Me.__BuildControlSpnEmerg()
             parser.AddParsedSubObject(emergencySpan)
-            parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(12998, 2236, True))
+            parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                </div>" & vbCrLf & "            "))
             fromDateHidden = Me.__BuildControlhidFRMdt()
             parser.AddParsedSubObject(fromDateHidden)
             parser.AddParsedSubObject(New LiteralControl(vbCrLf & "            "))
@@ -828,7 +828,7 @@ Namespace ASP
             parser.AddParsedSubObject(New LiteralControl(vbCrLf & "            "))
             refreshButton = Me.__BuildControlbtnRefreshs()
             parser.AddParsedSubObject(refreshButton)
-            parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(15234, 434, True))
+            parser.AddParsedSubObject(New LiteralControl(vbCrLf & "        "))
         End Sub
 
         <System.Diagnostics.DebuggerNonUserCode()>
@@ -852,7 +852,7 @@ Namespace ASP
             parser.AddParsedSubObject(New LiteralControl(vbCrLf & "    "))
             homePanel = Me.__BuildControlUpdHome()
             parser.AddParsedSubObject(homePanel)
-            parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(15668, 8356, True))
+            parser.AddParsedSubObject(New LiteralControl(vbCrLf & "    <script type=""text/javascript"" src=""TheaterReception.js""></script>" & vbCrLf))
         End Sub
 
         <System.Diagnostics.DebuggerNonUserCode()>
