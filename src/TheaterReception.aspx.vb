@@ -162,4 +162,25 @@ Partial Public Class Theatre_TheaterReception
 
         Return ReturnData
     End Function
+    <WebMethod()>
+    Public Shared Function RevertPatient(ByVal ParamData As List(Of Dictionary(Of String, String))) As Dictionary(Of String, String)
+        Dim _genFn As New GenFunction
+        Dim ReturnData As New Dictionary(Of String, String)
+        Try
+            Dim Output As Object = New Cylaza.Mediware.CAS.Domain.TheaterBLL().RevertPatientArrival(ParamData, HttpContext.Current.Session("UserCode"), HttpContext.Current.Session("HoCode"))
+            ReturnData.Add("Flag", If(TypeOf Output Is Boolean, If(CBool(Output), "Success", "Failure"), CStr(Output)))
+        Catch ex As Exception
+            _genFn.AddToLogFile("Method : " & System.Reflection.MethodBase.GetCurrentMethod().Name & " , Exception: " & ex.Message & " Exception Path : " & HttpContext.Current.Request.RawUrl, ex, "", "")
+            ReturnData.Add("Flag", "Failure")
+        End Try
+        Return ReturnData
+    End Function
+    <WebMethod()>
+    Public Shared Function GetDoctorList(ByVal prefixText As String) As List(Of Dictionary(Of String, String))
+        Dim Doctors As New List(Of Dictionary(Of String, String))
+        For Each row As DataRow In New Cylaza.Mediware.CAS.Domain.TheaterBLL().GetDoctorList(prefixText).Rows
+            Doctors.Add(New Dictionary(Of String, String) From {{"DOCODE", row("DOCODE").ToString()}, {"DOC_NAME", row("DOC_NAME").ToString()}})
+        Next
+        Return Doctors
+    End Function
 End Class
