@@ -1,12 +1,7 @@
 Imports Xunit
 
 Public Class ArrivalTests
-    Private ReadOnly site As New TheatreSite
-
-    Public Sub New()
-        TheatreSite.MakeData()
-        site.SignIn("TA", "TREVERT")
-    End Sub
+    Inherits SignedInTest
 
     <Fact>
     Public Sub MarkPatientSavesTheChosenTheatreAndTheInStatus()

@@ -108,3 +108,13 @@ Public Class TheatreSite
         Return String.Join(",", Rows().ConvertAll(Function(row) row.PtNo))
     End Function
 End Class
+
+' A test that starts on fresh test data, signed in as TREVERT of hospital TA, who holds the revert right.
+Public MustInherit Class SignedInTest
+    Protected ReadOnly site As New TheatreSite
+
+    Protected Sub New()
+        TheatreSite.MakeData()
+        site.SignIn("TA", "TREVERT")
+    End Sub
+End Class
