@@ -132,6 +132,10 @@ Partial Public Class Theatre_TheaterReception
         Dim _genFn As New GenFunction
         Dim ReturnData As New Dictionary(Of String, String)
         Try
+            If Len(Trim(Convert.ToString(HttpContext.Current.Session("UserCode")))) = 0 Then
+                ReturnData.Add("Flag", "Failure")
+                Return ReturnData
+            End If
             Dim whereClause As String = " where upper(REPLACE(TDC_DESC, chr(32), '')) = 'IN' "
             Dim dtData As DataTable = New Cylaza.Mediware.CAS.Domain.TheaterBLL().GetTheatreStatus(whereClause)
             Dim Tman_Code As String = ""
@@ -167,6 +171,10 @@ Partial Public Class Theatre_TheaterReception
         Dim _genFn As New GenFunction
         Dim ReturnData As New Dictionary(Of String, String)
         Try
+            If New Cylaza.Mediware.CAS.Domain.LabResultBLL().GetUserRightsCount(HttpContext.Current.Session("HoCode"), HttpContext.Current.Session("UserCode"), HttpContext.Current.Session("UserName"), "TH", "S", "ALLOW_REVERT_STATUS") = 0 Then
+                ReturnData.Add("Flag", "Failure")
+                Return ReturnData
+            End If
             Dim Output As Object = New Cylaza.Mediware.CAS.Domain.TheaterBLL().RevertPatientArrival(ParamData, HttpContext.Current.Session("UserCode"), HttpContext.Current.Session("HoCode"))
             ReturnData.Add("Flag", If(TypeOf Output Is Boolean, If(CBool(Output), "Success", "Failure"), CStr(Output)))
         Catch ex As Exception

@@ -23,4 +23,10 @@ Public Class ArrivalTests
             "{""ParamData"":[{""PT_NO"":""PT00007704"",""TB_SLNO"":"""",""IP_NO"":""IPT7704"",""TH_CODE"":""TT1""}]}"))
         Assert.Equal(1L, TheatreSite.Sql("SELECT count(*) FROM theatre_booking_status WHERE ho_code = 'TA' AND td_code = (SELECT td_code FROM theatre_status WHERE tdc_desc = 'IN')"))
     End Sub
+
+    <Fact>
+    Public Sub MarkPatientWithoutSessionIsRefused()
+        Assert.Equal("{""d"":{""Flag"":""Failure""}}", New TheatreSite().CallMethod("MarkPatient",
+            "{""ParamData"":[{""PT_NO"":""PT00007701"",""TB_SLNO"":""" & TheatreSite.Booking("PT00007701") & """,""IP_NO"":"""",""TH_CODE"":""TT2""}]}"))
+    End Sub
 End Class

@@ -25,4 +25,14 @@ Public Class RevertTests
         Assert.Equal(1L, TheatreSite.Sql("SELECT count(*) FROM theatre_booking_status WHERE tb_slno = @p0", CInt(booking)))
         Assert.Equal(0L, TheatreSite.Sql("SELECT count(*) FROM theatre_revert_log WHERE tb_slno = @p0", CInt(booking)))
     End Sub
+
+    <Fact>
+    Public Sub RevertWithoutTheRightIsRefused()
+        Dim booking As String = TheatreSite.Booking("PT00007702")
+        Dim nurse As New TheatreSite
+        nurse.SignIn("TA", "TNORIGHT")
+        Assert.Equal("{""d"":{""Flag"":""Failure""}}", nurse.CallMethod("RevertPatient",
+            "{""ParamData"":[{""TB_SLNO"":""" & booking & """,""PT_NO"":""PT00007702"",""REASON"":""Wrong patient""}]}"))
+        Assert.Equal(1L, TheatreSite.Sql("SELECT count(*) FROM theatre_booking_status WHERE tb_slno = @p0", CInt(booking)))
+    End Sub
 End Class
