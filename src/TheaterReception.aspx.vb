@@ -30,8 +30,6 @@ Partial Public Class Theatre_TheaterReception
 #Region "General"
     Private Sub FillRepeater(Optional ByVal _filter As String = "")
         Try
-            Dim dtNew As New DataTable
-            Dim dtPatient As DataTable
             Dim dtTotal As DataTable
             Dim _theatreBll As New Cylaza.Mediware.CAS.Domain.TheaterBLL()
             Dim IsShowAll As Boolean
@@ -79,7 +77,6 @@ Partial Public Class Theatre_TheaterReception
                 IsShowAll = False
             End If
             dtTotal = _theatreBll.GetPatientList(_filter, Session("HoCode"), IsShowAll)
-            dtPatient = New Data.DataTable
 
             rptBookingList.DataSource = dtTotal
             rptBookingList.DataBind()
@@ -109,7 +106,7 @@ Partial Public Class Theatre_TheaterReception
                 End If
                 Dim theatre As HtmlInputHidden = CType(e.Item.FindControl("hidthcode"), HtmlInputHidden)
                 If theatre.Value.Trim.Length > 0 Then
-                    ddlData.SelectedValue = CType(e.Item.FindControl("hidthcode"), HtmlInputHidden).Value.Trim()
+                    ddlData.SelectedValue = theatre.Value.Trim()
                 End If
             End If
         Catch ex As Exception
@@ -142,8 +139,7 @@ Partial Public Class Theatre_TheaterReception
             If dtData.Rows.Count > 0 Then
                 Tman_Code = dtData.Rows(0)("TD_CODE").ToString()
             End If
-            Dim Output As Object = New Object
-            Output = New Cylaza.Mediware.CAS.Domain.TheaterBLL().SavePatientArrival(ParamData, Tman_Code, HttpContext.Current.Session("HoCode"))
+            Dim Output As Object = New Cylaza.Mediware.CAS.Domain.TheaterBLL().SavePatientArrival(ParamData, Tman_Code, HttpContext.Current.Session("HoCode"))
             If Not IsNothing(Output) Then
                 If TypeOf Output Is Boolean Then
                     If CBool(Output) Then
