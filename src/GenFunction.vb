@@ -2,9 +2,14 @@ Imports System.IO
 Imports System.Web
 
 Public Class GenFunction
+    Public Function IsSignedIn() As Boolean
+        Dim context As HttpContext = HttpContext.Current
+        Return context.Session IsNot Nothing AndAlso Len(Trim(Convert.ToString(context.Session("UserCode")))) > 0
+    End Function
+
     Public Sub CheckSession()
         Dim context As HttpContext = HttpContext.Current
-        If context.Session Is Nothing OrElse Len(Trim(Convert.ToString(context.Session("UserCode")))) = 0 Then
+        If Not IsSignedIn() Then
             context.Response.Redirect("~/Login.aspx?ReturnUrl=" & HttpUtility.UrlEncode(context.Request.RawUrl))
         End If
     End Sub

@@ -129,7 +129,7 @@ Partial Public Class Theatre_TheaterReception
         Dim _genFn As New GenFunction
         Dim ReturnData As New Dictionary(Of String, String)
         Try
-            If Len(Trim(Convert.ToString(HttpContext.Current.Session("UserCode")))) = 0 Then
+            If Not _genFn.IsSignedIn() Then
                 ReturnData.Add("Flag", "Failure")
                 Return ReturnData
             End If
